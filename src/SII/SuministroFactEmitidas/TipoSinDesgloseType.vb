@@ -1,0 +1,12 @@
+Namespace SII.SuministroFactEmitidas
+
+    ''' <summary>
+    ''' VAT breakdown of an invoice, or of its deliveries.
+    ''' </summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.3056.0"), _
+     System.SerializableAttribute(), _
+     System.Xml.Serialization.XmlTypeAttribute(Namespace:="https://www2.agenciatributaria.gob.es/static_files/common/internet/dep/aplicaciones/es/aeat/ssii/fact/ws/SuministroInformacion.xsd")> _
+    Partial Public Class TipoSinDesgloseType
+        Public Property Sujeta As SujetaType
+    End Class
+End Namespace

@@ -1,0 +1,14 @@
+Namespace SII.SuministroFactRecibidas
+
+    ''' <summary>
+    ''' One input VAT line, with the REAGYP compensation where there is one.
+    ''' </summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.3056.0"), _
+     System.SerializableAttribute(), _
+     System.Xml.Serialization.XmlTypeAttribute(Namespace:="https://www2.agenciatributaria.gob.es/static_files/common/internet/dep/aplicaciones/es/aeat/ssii/fact/ws/SuministroInformacion.xsd")> _
+    Partial Public Class DetalleIVARecibidaType
+        Public Property BaseImponible As String
+        Public Property CuotaSoportada As String
+        Public Property ImporteCompensacionREAGYP As String
+    End Class
+End Namespace

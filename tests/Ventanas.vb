@@ -28,11 +28,30 @@ Friend Module Ventanas
         Return Nothing
     End Function
 
-    ''' <summary>Opens Form1 as the program does, choosing the first certificate offered.</summary>
-    Function AbrirForm1() As Form1
+    ''' <summary>
+    ''' Answers the certificate chooser: selects the certificate whose subject holds parteSujeto and
+    ''' presses Aceptar, after noting in ofrecidos the subjects it lists.
+    ''' </summary>
+    Sub Elegir(ByVal parteSujeto As String, Optional ByVal ofrecidos As List(Of String) = Nothing)
+        Responder("Certificados", Sub(d)
+                                      For Each fila As ListViewItem In d.Controls.OfType(Of ListView)().First().Items
+                                          ofrecidos?.Add(fila.Text)
+                                          fila.Selected = fila.Text.Contains(parteSujeto)
+                                      Next
+                                      Boton(d, "Aceptar").PerformClick()
+                                  End Sub)
+    End Sub
+
+    ''' <summary>Opens Form1 as the program does, choosing the titular's certificate.</summary>
+    Function AbrirForm1(Optional ByVal parteSujeto As String = "VATES-B12345678", Optional ByVal ofrecidos As List(Of String) = Nothing) As Form1
         Dim ventana As New Form1()
-        Responder("Certificados", Sub(d) Boton(d, "Aceptar").PerformClick())
+        Elegir(parteSujeto, ofrecidos)
         ventana.Show()
         Return ventana
+    End Function
+
+    ''' <summary>A file that stubs/start made in stubs/out.</summary>
+    Function Fichero(ByVal nombre As String) As String
+        Return IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/out", nombre))
     End Function
 End Module

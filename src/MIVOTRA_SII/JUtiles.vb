@@ -50,10 +50,9 @@ Namespace MIVOTRA_SII
                     Dim extensiones As X509ExtensionEnumerator = certificados.Item(i).Extensions.GetEnumerator()
                     While extensiones.MoveNext()
                         Dim extension As X509Extension = extensiones.Current
-                        ' The match is on the extension's display name text, not its OID value, so
-                        ' only extensions reported under this exact Spanish name are checked.
-                        ' Certificates without such an extension are left out.
-                        If extension.Oid.FriendlyName = "Uso de la clave" Then
+                        ' The key usage extension is found by its OID value, whatever the system's
+                        ' language. Certificates without such an extension are left out.
+                        If extension.Oid.Value = "2.5.29.15" Then
                             ' Kept only if the DigitalSignature bit is set; other bits may be set
                             ' too. For example, DigitalSignature plus KeyEncipherment still
                             ' passes.
@@ -129,9 +128,8 @@ Namespace MIVOTRA_SII
         ''' <remarks></remarks>
         Public Shared Function getCertificado(ByVal Indice As Int32) As X509Certificate2
             Try
-                ' With no store name given, this opens the personal (My) store of the current
-                ' user.
-                Dim Store As X509Store = New X509Store(StoreLocation.CurrentUser)
+                ' The personal (My) store of the current user, named as Mono's store folder is.
+                Dim Store As X509Store = New X509Store(StoreName.My, StoreLocation.CurrentUser)
                 Store.Open(OpenFlags.ReadOnly)
                 ' The index is into the unfiltered store, so it does not match positions in the
                 ' dialog list built by GetAll. An out-of-range index returns Nothing.
@@ -149,7 +147,7 @@ Namespace MIVOTRA_SII
         Public Shared Function getCertificado(ByVal Nombre As String) As X509Certificate2
             Try
                 Dim CertStore As X509Store
-                CertStore = New X509Store(StoreLocation.CurrentUser)
+                CertStore = New X509Store(StoreName.My, StoreLocation.CurrentUser)
                 CertStore.Open(OpenFlags.ReadOnly)
 
                 Dim certColl As X509Certificate2Collection

@@ -781,6 +781,10 @@ Public Class Form1
         End Try
 
         ListView1.Visible = True
+        ' Mono lays out the column headers replaced while the list was hidden only on an update
+        ' made once it is shown again; without it they stay hidden and cannot be clicked.
+        ListView1.BeginUpdate()
+        ListView1.EndUpdate()
         Me.Refresh()
         Me.Enabled = True
         Me.Cursor = Cursors.Default

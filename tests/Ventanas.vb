@@ -2,15 +2,19 @@
 
 ''' <summary>
 ''' Answers the program's modal windows as a user would: a timer, started before the call that
-''' opens one, waits for the window by its title and then acts on it.
+''' opens one, waits for the window and then acts on it.
 ''' </summary>
 Friend Module Ventanas
 
     Sub Responder(ByVal titulo As String, ByVal accion As Action(Of Form))
+        Responder(Function(f) f.Text = titulo, accion)
+    End Sub
+
+    Sub Responder(ByVal cual As Func(Of Form, Boolean), ByVal accion As Action(Of Form))
         Dim reloj As New Timer()
         reloj.Interval = 100
         AddHandler reloj.Tick, Sub()
-                                   Dim abierta = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Text = titulo AndAlso f.Visible)
+                                   Dim abierta = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Visible AndAlso cual(f))
                                    If abierta IsNot Nothing Then
                                        reloj.Stop()
                                        accion(abierta)
@@ -27,6 +31,18 @@ Friend Module Ventanas
         Next
         Return Nothing
     End Function
+
+    ''' <summary>
+    ''' Answers the next message box (MsgBox), noting its text in avisos. Mono's message box draws
+    ''' its text itself, and keeps it in its field msgbox_text.
+    ''' </summary>
+    Sub Aceptar(ByVal avisos As List(Of String))
+        Responder(Function(f) f.GetType().Name = "MessageBoxForm",
+                  Sub(m)
+                      avisos.Add(m.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(m))
+                      m.Close()
+                  End Sub)
+    End Sub
 
     ''' <summary>
     ''' Answers the certificate chooser: selects the certificate whose subject holds parteSujeto and

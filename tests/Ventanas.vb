@@ -66,8 +66,8 @@ Friend Module Ventanas
         Return ventana
     End Function
 
-    ''' <summary>A file that stubs/start made in stubs/out.</summary>
+    ''' <summary>A file that stubs/start made.</summary>
     Function Fichero(ByVal nombre As String) As String
-        Return IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/out", nombre))
+        Return IO.Path.Combine("/var/lib/consultasii", nombre)
     End Function
 End Module

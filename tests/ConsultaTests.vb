@@ -1,19 +1,5 @@
 Public Class ConsultaTests
 
-    ''' <summary>Consultar for 2017 and the period given, in the ledger given (0 issued, 1 received).</summary>
-    Private Shared Sub Consultar(ByVal ventana As Form1, ByVal libro As Integer, ByVal periodo As String, Optional ByVal pruebas As Boolean = False)
-        ventana.ComboBox1.SelectedItem = "2017"
-        ventana.ComboBox2.SelectedItem = periodo
-        ventana.ComboBox3.SelectedIndex = libro
-        ventana.CheckBox1.Checked = pruebas
-        ventana.Button1.PerformClick()
-    End Sub
-
-    ''' <summary>The columns given of each row, joined by "|".</summary>
-    Private Shared Function Filas(ByVal ventana As Form1, ParamArray columnas As Integer()) As String()
-        Return ventana.ListView1.Items.Cast(Of ListViewItem)().Select(Function(f) String.Join("|", columnas.Select(Function(c) f.SubItems(c).Text))).ToArray()
-    End Function
-
     <Fact>
     Public Sub Consultar_Emitidas_ListaElPeriodoDelTitularConSusTotales()
         Using ventana = AbrirForm1()

@@ -66,6 +66,25 @@ Friend Module Ventanas
         Return ventana
     End Function
 
+    ''' <summary>Consultar for 2017 and the period given, in the ledger given (0 issued, 1 received).</summary>
+    Sub Consultar(ByVal ventana As Form1, ByVal libro As Integer, ByVal periodo As String, Optional ByVal pruebas As Boolean = False)
+        ventana.ComboBox1.SelectedItem = "2017"
+        ventana.ComboBox2.SelectedItem = periodo
+        ventana.ComboBox3.SelectedIndex = libro
+        ventana.CheckBox1.Checked = pruebas
+        ventana.Button1.PerformClick()
+    End Sub
+
+    ''' <summary>The columns given of each row, joined by "|".</summary>
+    Function Filas(ByVal ventana As Form1, ParamArray columnas As Integer()) As String()
+        Return ventana.ListView1.Items.Cast(Of ListViewItem)().Select(Function(f) String.Join("|", columnas.Select(Function(c) f.SubItems(c).Text))).ToArray()
+    End Function
+
+    ''' <summary>A click on the header of the column given, as the list raises it.</summary>
+    Sub PulsarCabecera(ByVal ventana As Form1, ByVal columna As Integer)
+        GetType(ListView).GetMethod("OnColumnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ventana.ListView1, {New ColumnClickEventArgs(columna)})
+    End Sub
+
     ''' <summary>A file that stubs/start made.</summary>
     Function Fichero(ByVal nombre As String) As String
         Return IO.Path.Combine("/var/lib/consultasii", nombre)

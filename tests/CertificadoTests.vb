@@ -1,5 +1,3 @@
-Imports System.Security.Cryptography.X509Certificates
-
 Public Class CertificadoTests
 
     <Fact>

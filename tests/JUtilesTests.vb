@@ -1,6 +1,3 @@
-Imports ConsultaSII.MIVOTRA_SII
-Imports ConsultaSII.SII.SuministroFactEmitidas
-
 Public Class JUtilesTests
 
     <Fact>

@@ -4,10 +4,6 @@
 ' the real service does. A query is answered with the records of its ledger file (produccion.xml or
 ' pruebas.xml, by the host asked) whose book, titular NIF, year and period match the query's.
 ' Arguments: the server certificate and its key, as PEM files.
-Imports System.Net
-Imports System.Security.Cryptography.X509Certificates
-Imports Microsoft.AspNetCore.Hosting
-Imports Microsoft.AspNetCore.Server.Kestrel.Https
 
 Module Program
     ReadOnly Soap As XNamespace = "http://schemas.xmlsoap.org/soap/envelope/"

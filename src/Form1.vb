@@ -147,10 +147,11 @@ Public Class Form1
             Dim headers() As String = ListView1.Columns.Cast(Of Object)().Select(Function(ch) DirectCast(ch, ColumnHeader)).Select(Function(ch) ch.Text).ToArray
             Dim items As String()() = ListView1.Items.Cast(Of Object)().Select(Function(item) DirectCast(item, ListViewItem)).Select(Function(lvi) lvi.SubItems.Cast(Of Object)().Select(Function(subitem) DirectCast(subitem, ListViewItem.ListViewSubItem)).Select(Function(si) si.Text).ToArray).ToArray
             ' Semicolon separator, because the amounts are formatted with the culture's decimal
-            ' comma.
-            outFile = (String.Join(";", headers) & Environment.NewLine)
+            ' comma. A field holding a separator, quote or line break is quoted.
+            Dim Campo = Function(t As String) If(t.IndexOfAny({";"c, """"c, ControlChars.Cr, ControlChars.Lf}) > -1, """" & t.Replace("""", """""") & """", t)
+            outFile = (String.Join(";", headers.Select(Campo)) & Environment.NewLine)
             For Each Line As String() In items
-                outFile += String.Join(";", Line) & Environment.NewLine
+                outFile += String.Join(";", Line.Select(Campo)) & Environment.NewLine
             Next
             ' The trailing line break is removed so the file ends with the last row.
             outFile = outFile.TrimEnd(ControlChars.Cr, ControlChars.Lf)
@@ -232,6 +233,11 @@ Public Class Form1
                 .Columns.Add("R.Externa", 80)
                 .Columns.Add("Errores", 300, HorizontalAlignment.Left)
             End With
+            ' An empty result comes back as Nothing and is reported in a message.
+            If RegistroResp.RegistroRespuestaConsultaLRFacturasRecibidas Is Nothing Then
+                MsgBox("No existen datos con este criterio.", MsgBoxStyle.Information, "Resultados Consulta")
+                Return True
+            End If
             Dim xi As Int64 = 1
             Dim xc As Int64 = RegistroResp.RegistroRespuestaConsultaLRFacturasRecibidas.Count
 

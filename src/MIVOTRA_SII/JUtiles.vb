@@ -22,10 +22,11 @@ Namespace MIVOTRA_SII
                 ' shown.
                 Dim xmlSerial As XmlSerializer = New XmlSerializer(GetType(SII.SuministroFactEmitidas.RespuestaLRFEmitidasType))
                 ' FileMode.Create overwrites an existing file of the same name.
-                Dim fs As FileStream = New FileStream(Fichero, FileMode.Create)
-                xmlSerial.Serialize(fs, oLRFE)
-                fs.Flush()
-                fs.Close()
+                Using fs As FileStream = New FileStream(Fichero, FileMode.Create)
+                    xmlSerial.Serialize(fs, oLRFE)
+                    fs.Flush()
+                    fs.Close()
+                End Using
             Catch ex As Exception
                 ' Errors are shown to the user and not rethrown, so the caller cannot tell whether
                 ' the file was written.
@@ -92,9 +93,9 @@ Namespace MIVOTRA_SII
         ''' <returns></returns>
         ''' <remarks></remarks>
         Public Shared Function AppPath() As String
-            ' CurDir is the process's current working directory, which can change at run time and
-            ' differ from the executable's folder used by aComSII.AppPath.
-            Return FileSystem.CurDir
+            ' BaseDirectory is the application's folder, as in aComSII.AppPath, whatever the current
+            ' directory.
+            Return System.AppDomain.CurrentDomain.BaseDirectory
         End Function
         ''' <summary>
         ''' Obtiene el periodo a partir de una fecha

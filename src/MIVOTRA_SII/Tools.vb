@@ -1,15 +1,14 @@
 Namespace MIVOTRA_SII
 ''' <summary>
-''' codigo is a String but is filled from a Short parameter.
+''' A code and its description.
 ''' </summary>
 Friend Class Criterio
     Public Property codigo As String
     Public Property Detalle As String
     ''' <summary>
-    ''' Because the code passes through Short, "01" is converted to 1 and stored as "1"; leading
-    ''' zeros are lost and a non-numeric code throws.
+    ''' The code is kept as given, so "01" keeps its leading zero.
     ''' </summary>
-    Public Sub New(ByVal _Codigo As Short, ByVal _Detalle As String)
+    Public Sub New(ByVal _Codigo As String, ByVal _Detalle As String)
         codigo = _Codigo
         Detalle = _Detalle
     End Sub
@@ -38,7 +37,7 @@ Public Class aComSII
 
         ' A missing file yields an empty string rather than an error.
         If My.Computer.FileSystem.FileExists(fileName) Then
-            Using stream As New System.IO.FileStream(fileName, System.IO.FileMode.Open)
+            Using stream As New System.IO.FileStream(fileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
                 ' The length is narrowed to Integer, so files must stay under 2 GB.
                 Dim arrImage As Byte() = New System.IO.BinaryReader(stream).ReadBytes(stream.Length)
                 stream.Close()

@@ -95,7 +95,7 @@ Public Class Form1
             ' The title is reset first so that pressing Button2 again does not append to the
             ' previous one.
             Me.Text = "MIVOTRA - Consulta de Facturas AEAT SII - "
-            Dim k As String = oCertificado.NotAfter.ToString
+            Dim Caducidad As String = oCertificado.NotAfter.ToString
             For Each Linea As String In oCertificado.Subject.Split(",")
                 Dim PiezaLinea() = Linea.Trim.Split("=")
                 If PiezaLinea(0).Trim = "O" Then
@@ -125,14 +125,14 @@ Public Class Form1
                     End Select
                 End If
             Next
-            Me.Text += " [" & k & "]"
+            Me.Text += " [" & Caducidad & "]"
         Catch ex As Exception
 
         End Try
 
     End Sub
     'Exportaciones
-    Private Sub btExportat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btExportar.Click
+    Private Sub btExportar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btExportar.Click
         Dim outFile As String = ""
         Dim dlg As New SaveFileDialog()
         dlg.Title = "Destino del fichero de exportación"

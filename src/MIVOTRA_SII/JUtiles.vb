@@ -81,9 +81,9 @@ Namespace MIVOTRA_SII
             Dim storeCerts As X509Certificate2Collection = X509Certificate2UI.SelectFromCollection(GetAll(), "Certificados", "Seleccione el certificado para firmar", X509SelectionFlag.SingleSelection)
             ' An empty selection leaves oCert as Nothing.
             If storeCerts.Count > 0 Then
-                Dim m_Enumerator As X509Certificate2Enumerator = storeCerts.GetEnumerator()
-                m_Enumerator.MoveNext()
-                oCert = m_Enumerator.Current
+                Dim Enumerador As X509Certificate2Enumerator = storeCerts.GetEnumerator()
+                Enumerador.MoveNext()
+                oCert = Enumerador.Current
             End If
             Return oCert
         End Function

@@ -144,8 +144,8 @@ Public Class Form1
         If dlg.ShowDialog = DialogResult.OK Then
             ' Header and row texts come from the columns currently shown, so the file follows
             ' whichever ledger was queried last, in the current sort order.
-            Dim headers() As String = ListView1.Columns.Cast(Of Object)().Select(Function(ch) DirectCast(ch, ColumnHeader)).Select(Function(ch) ch.Text).ToArray
-            Dim items As String()() = ListView1.Items.Cast(Of Object)().Select(Function(item) DirectCast(item, ListViewItem)).Select(Function(lvi) lvi.SubItems.Cast(Of Object)().Select(Function(subitem) DirectCast(subitem, ListViewItem.ListViewSubItem)).Select(Function(si) si.Text).ToArray).ToArray
+            Dim headers() As String = ListView1.Columns.Cast(Of ColumnHeader)().Select(Function(ch) ch.Text).ToArray
+            Dim items As String()() = ListView1.Items.Cast(Of ListViewItem)().Select(Function(lvi) lvi.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(si) si.Text).ToArray).ToArray
             ' Semicolon separator, because the amounts are formatted with the culture's decimal
             ' comma. A field holding a separator, quote or line break is quoted.
             Dim Campo = Function(t As String) If(t.IndexOfAny({";"c, """"c, ControlChars.Cr, ControlChars.Lf}) > -1, """" & t.Replace("""", """""") & """", t)

@@ -190,7 +190,6 @@ Public Class Form1
 
     'CONSULTAR
     Private Function Enviar_ConsultaR() As Boolean
-        Dim oRespuesta As New SII.SuministroFactRecibidas.RespuestaConsultaLRFacturasRecibidasType
         ' Transport security with a client certificate: the certificate chosen in PonerCertificado
         ' authenticates the TLS connection.
         Dim oBinding As New System.ServiceModel.BasicHttpBinding
@@ -208,8 +207,6 @@ Public Class Form1
         End If
 
         Dim oDR As New SII.SuministroFactRecibidas.siiSOAPClient(oBinding, New ServiceModel.EndpointAddress(gEndPoint))
-        Dim Total As Int64 = 0
-        Dim vc As Int32 = 0
         Try
             oDR.ClientCredentials.ClientCertificate.Certificate = oCertificado
             Dim RegistroResp = oDR.ConsultaLRFacturasRecibidas(oLRFR)
@@ -294,7 +291,6 @@ Public Class Form1
             Next
             Enviar_ConsultaR = True
         Catch ex As Exception
-            Dim Fault As String = ex.Message
             MsgBox(ex.Message)
             Enviar_ConsultaR = False
         End Try
@@ -341,8 +337,6 @@ Public Class Form1
             gEndPoint = "https://www7.aeat.es/wlpl/SSII-FACT/ws/fe/SiiFactFEV1SOAP"
         End If
         Dim oDR As New SII.SuministroFactEmitidas.siiSOAPClient(oBinding, New ServiceModel.EndpointAddress(gEndPoint))
-        Dim Total As Int64 = 0
-        Dim vc As Int32 = 0
         Me.Refresh()
         Try
             ' Twelve columns here, indexes 0 to 11, with column 9 holding the breakdown code from
@@ -443,7 +437,6 @@ Public Class Form1
             End If
             Enviar_Consulta = True
         Catch ex As Exception
-            Dim Fault As String = ex.Message
             MsgBox(ex.Message)
             Enviar_Consulta = False
         End Try
@@ -456,8 +449,6 @@ Public Class Form1
         Dim gBase As Double = 0
         Dim gCuota As Double = 0
         Dim gDeducible As Double = 0
-        Dim Desg1 As New SII.SuministroFactEmitidas.TipoSinDesgloseType
-        Dim Desg2 As New SII.SuministroFactEmitidas.TipoConDesgloseType
         With rx
             'IPS
             Try
@@ -548,11 +539,10 @@ Public Class Form1
         ' exists. Services are checked last, so an invoice with both kinds shows "S" or "S.e".
         Dim gBase As Double = 0
         Dim gCuota As Double = 0
-        Dim Desg1 As New SII.SuministroFactEmitidas.TipoSinDesgloseType
-        Dim Desg2 As New SII.SuministroFactEmitidas.TipoConDesgloseType
+        Dim Desg1 As SII.SuministroFactEmitidas.TipoSinDesgloseType
+        Dim Desg2 As SII.SuministroFactEmitidas.TipoConDesgloseType
         Dim EsSinDesglose As Boolean = False
         Dim gTasa As String = "F"
-        Dim gBase1 As Double = 0
         'Sin Desglose
         Try
             ' TipoDesglose.Item is either TipoSinDesgloseType or TipoConDesgloseType. The check
@@ -564,9 +554,7 @@ Public Class Form1
                 'SIN DESGLOSE:Sujeta-> No Exenta
                 Try
                     For Each itemx As SII.SuministroFactEmitidas.DetalleIVAEmitidaType In Desg1.Sujeta.NoExenta.DesgloseIVA
-                        gBase1 = getStringToDouble(itemx.BaseImponible)
-                        gBase += gBase1
-                        gBase1 = 0
+                        gBase += getStringToDouble(itemx.BaseImponible)
                         gCuota += getStringToDouble(itemx.CuotaRepercutida)
                     Next
                 Catch ex As Exception
@@ -622,7 +610,7 @@ Public Class Form1
                 End Try
                 Try
                     If Desg2.PrestacionServicios IsNot Nothing Then
-                        Dim Desg3 As New SII.SuministroFactEmitidas.TipoSinDesglosePrestacionType
+                        Dim Desg3 As SII.SuministroFactEmitidas.TipoSinDesglosePrestacionType
 
                         Desg3 = Desg2.PrestacionServicios
                         gTasa = "S"
@@ -832,7 +820,6 @@ Public Class Form1
     End Sub
 
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
-        Static intCurrentPage As Int32 = 0
         ' Nothing is printed unless the list is in Details view.
         If ListView1.View = View.Details Then
             PrintDetails(e)

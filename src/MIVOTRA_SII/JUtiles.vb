@@ -152,7 +152,6 @@ Namespace MIVOTRA_SII
                 CertStore.Open(OpenFlags.ReadOnly)
 
                 Dim certColl As X509Certificate2Collection
-                certColl = New X509Certificate2Collection()
                 ' FindBySubjectName matches any certificate whose subject contains the text, and
                 ' validOnly False keeps expired or untrusted ones.
                 certColl = CertStore.Certificates.Find(X509FindType.FindBySubjectName, Nombre, False)

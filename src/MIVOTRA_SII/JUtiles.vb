@@ -47,7 +47,7 @@ Namespace MIVOTRA_SII
                 store.Open(OpenFlags.OpenExistingOnly)
                 Dim certificados As X509Certificate2Collection = store.Certificates
                 Dim Cert As X509Certificate2Collection = New X509Certificate2Collection()
-                For i As Integer = 0 To certificados.Count - 1 Step 1
+                For i As Integer = 0 To certificados.Count - 1
                     Dim extensiones As X509ExtensionEnumerator = certificados.Item(i).Extensions.GetEnumerator()
                     While extensiones.MoveNext()
                         Dim extension As X509Extension = extensiones.Current
